@@ -34,6 +34,8 @@ Public Class Form1
     Private searchHistory As New List(Of String)
     Dim isEdit As Boolean = False
     Private synonymDictionary As New Dictionary(Of String, List(Of String))
+    ' The entries behind the rows of lstAddresses, in the order shown.
+    Private displayedEntries As List(Of AddressEntry)
 
     Private Sub AddressManager_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadAddresses()
@@ -73,18 +75,15 @@ Public Class Form1
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
-        ' The list box index is used directly as an addressList index, which lines up only while
-        ' the box shows the whole list in its stored order.
         If lstAddresses.SelectedIndex >= 0 Then
             ' While the edited entry sits outside addressList, the controls that could reorder,
             ' filter, import or search it are disabled.
             ChangeControls(False)
             isEdit = True
 
-            ' The index is captured before the category is set below, because that selection fires
+            ' The entry is captured before the category is set below, because that selection fires
             ' the category filter, which rebuilds the list box and drops its selection.
-            Dim selectedIndex As Integer = lstAddresses.SelectedIndex
-            Dim selectedEntry As AddressEntry = addressList(selectedIndex)
+            Dim selectedEntry As AddressEntry = displayedEntries(lstAddresses.SelectedIndex)
 
             txtName.Text = selectedEntry.Name
             txtAddress.Text = selectedEntry.Address
@@ -93,7 +92,7 @@ Public Class Form1
 
             ' The entry leaves addressList while it is being edited. Add, or closing the form,
             ' puts a copy rebuilt from the text boxes back, with DateAdded reset to now.
-            addressList.RemoveAt(selectedIndex)
+            addressList.Remove(selectedEntry)
             UpdateAddressListBox()
 
         Else
@@ -105,9 +104,7 @@ Public Class Form1
         If lstAddresses.SelectedIndex >= 0 Then
             Dim result As DialogResult = MessageBox.Show("Are you sure you want to delete this entry?", "Confirm Delete", MessageBoxButtons.YesNo)
             If result = DialogResult.Yes Then
-                ' As in edit, this index maps to addressList only while the list box shows the
-                ' unfiltered list.
-                addressList.RemoveAt(lstAddresses.SelectedIndex)
+                addressList.Remove(displayedEntries(lstAddresses.SelectedIndex))
                 UpdateAddressListBox()
                 MessageBox.Show("Entry Deleted Successfully!")
             End If
@@ -143,6 +140,7 @@ Public Class Form1
 
         ' Display filtered entries if provided, otherwise display all entries
         Dim entriesToDisplay As List(Of AddressEntry) = If(filteredEntries Is Nothing, addressList, filteredEntries)
+        displayedEntries = entriesToDisplay
 
         For Each entry In entriesToDisplay
             Dim searchTerm = txtSearch.Text.Trim()
