@@ -51,6 +51,7 @@ Public Class Form1
             Dim newEntry As New AddressEntry(txtName.Text, txtAddress.Text, txtPhone.Text, cmbCategoryFilter.SelectedItem.ToString())
             addressList.Add(newEntry)
             isEdit = False
+            ChangeControls(True)
             UpdateAddressListBox()
             ClearFields()
             MessageBox.Show("Entry Added Successfully!")
