@@ -511,11 +511,11 @@ Public Class Form1
 
     Private Sub btnFilterByDate_Click(sender As Object, e As EventArgs) Handles btnFilterByDate.Click
         ' Filter entries by date range
-        Dim startDate As DateTime = dtpStartDate.Value
-        Dim endDate As DateTime = dtpEndDate.Value
+        Dim startDate As DateTime = dtpStartDate.Value.Date
+        Dim endDate As DateTime = dtpEndDate.Value.Date.AddDays(1)
 
-        ' Filter address entries based on date range
-        Dim filteredEntries As List(Of AddressEntry) = addressList.Where(Function(entry) entry.DateAdded >= startDate AndAlso entry.DateAdded <= endDate).ToList()
+        ' Filter address entries based on date range, both days included
+        Dim filteredEntries As List(Of AddressEntry) = addressList.Where(Function(entry) entry.DateAdded >= startDate AndAlso entry.DateAdded < endDate).ToList()
 
         ' Display filtered entries
         UpdateAddressListBox(filteredEntries)
