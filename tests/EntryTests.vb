@@ -86,9 +86,9 @@ Public Class EntryTests
         form.txtPhone.Text = "555-9"
         form.Close()
 
-        Dim saved = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of Form1.AddressEntry))(File.ReadAllText("addresses.json"))
-        Assert.Equal({"Work", "Family"}, saved.Select(Function(entry) entry.Category))
-        Assert.Equal(added, saved(0).DateAdded)
+        Dim entries = Saved()
+        Assert.Equal({"Work", "Family"}, entries.Select(Function(entry) entry.Category))
+        Assert.Equal(added, entries(0).DateAdded)
         form = New Form1()
         form.Show()
         Assert.Equal({"Ann, 1 Main Street, 555-1", "Bob, 2 Oak Road, 555-9"}, Rows())

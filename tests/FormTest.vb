@@ -43,11 +43,16 @@ Public MustInherit Class FormTest
                         End Sub)
     End Sub
 
+    ''' <summary>The entries that addresses.json in the working folder holds.</summary>
+    Protected Shared Function Saved() As List(Of Form1.AddressEntry)
+        Return Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of Form1.AddressEntry))(File.ReadAllText("addresses.json"))
+    End Function
+
     Protected Function Rows() As String()
         Return form.lstAddresses.Items.Cast(Of Object)().Select(Function(row) row.ToString()).ToArray()
     End Function
 
-    Private Shared Sub Press(dialog As Form, buttonText As String)
+    Protected Shared Sub Press(dialog As Form, buttonText As String)
         dialog.Controls.OfType(Of Button)().First(Function(button) button.Text = buttonText).PerformClick()
     End Sub
 

@@ -19,8 +19,7 @@ Public Class ListTests
 
         form.btnSortByPhone.PerformClick()
         form.Close()
-        Dim saved = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of Form1.AddressEntry))(File.ReadAllText("addresses.json"))
-        Assert.Equal({"Carl", "Bob", "Ann"}, saved.Select(Function(entry) entry.Name))
+        Assert.Equal({"Carl", "Bob", "Ann"}, Saved().Select(Function(entry) entry.Name))
     End Sub
 
     <Fact>

@@ -14,7 +14,7 @@ Public Class SearchTests
                    shown = {settingsForm.IsCaseSensitive, settingsForm.MatchWholeWords}
                    settingsForm.chkCaseSensitive.Checked = caseSensitive
                    settingsForm.chkMatchWholeWords.Checked = matchWholeWords
-                   If buttonText = "OK" Then settingsForm.btnOK.PerformClick() Else settingsForm.btnCancel.PerformClick()
+                   Press(settingsForm, buttonText)
                End Sub)
         form.btnSettings.PerformClick()
         Return shown
