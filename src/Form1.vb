@@ -33,6 +33,8 @@ Public Class Form1
     Dim matchWholeWords As Boolean = False
     Private searchHistory As New List(Of String)
     Dim isEdit As Boolean = False
+    ' The category of the entry under edit, kept for when the drop-down list does not hold it.
+    Dim editedCategory As String
     Private synonymDictionary As New Dictionary(Of String, List(Of String))
     ' The entries behind the rows of lstAddresses, in the order shown.
     Private displayedEntries As List(Of AddressEntry)
@@ -85,6 +87,7 @@ Public Class Form1
             ' The entry is captured before the category is set below, because that selection fires
             ' the category filter, which rebuilds the list box and drops its selection.
             Dim selectedEntry As AddressEntry = displayedEntries(lstAddresses.SelectedIndex)
+            editedCategory = selectedEntry.Category
 
             txtName.Text = selectedEntry.Name
             txtAddress.Text = selectedEntry.Address
@@ -116,9 +119,10 @@ Public Class Form1
 
     Private Sub AddressManager_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' The original entry was already removed when the edit began, so an edit still open at
-        ' close is saved from the text boxes rather than dropped.
+        ' close is saved from the text boxes rather than dropped, with its own category when none
+        ' is selected.
         If isEdit Then
-            Dim newEntry As New AddressEntry(txtName.Text, txtAddress.Text, txtPhone.Text, cmbCategoryFilter.SelectedItem.ToString())
+            Dim newEntry As New AddressEntry(txtName.Text, txtAddress.Text, txtPhone.Text, If(cmbCategoryFilter.SelectedItem, editedCategory).ToString())
             addressList.Add(newEntry)
         End If
         SaveAddresses()
@@ -288,7 +292,8 @@ Public Class Form1
             ' Write entries to CSV file
             Using writer As New StreamWriter(saveFileDialog.FileName)
                 For Each entry In addressList
-                    writer.WriteLine($"{entry.Name},{entry.Address},{entry.Phone},{entry.Category}")
+                    ' A field holding a comma or a quote is quoted, its quotes doubled, so import reads it whole.
+                    writer.WriteLine(String.Join(",", {entry.Name, entry.Address, entry.Phone, entry.Category}.Select(Function(field) If(field.Contains(",") OrElse field.Contains(""""), $"""{field.Replace("""", """""")}""", field))))
                 Next
             End Using
         End If
@@ -307,9 +312,8 @@ Public Class Form1
 
             ' Parse each line and add entry to the list
             For Each line As String In lines
-                Dim parts As String() = line.Split(","c)
-                ' No quoting is parsed, so a field containing a comma causes its line to be
-                ' skipped. Export writes fields unquoted, so such entries do not round-trip.
+                ' A field in quotes may hold commas, and two quotes in it stand for one.
+                Dim parts As String() = Regex.Matches(line, "(?<=^|,)(?:""((?:[^""]|"""")*)""(?=,|$)|([^,]*))").Cast(Of Match)().Select(Function(field) field.Groups(1).Value.Replace("""""", """") & field.Groups(2).Value).ToArray()
                 ' Imported rows are appended with no duplicate check and get the import time as
                 ' DateAdded.
                 If parts.Length = 4 Then

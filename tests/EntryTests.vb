@@ -80,18 +80,24 @@ Public Class EntryTests
     <Fact>
     Public Sub Close_SavesEveryEntryAndAnOpenEdit_AndTheNextStartShowsThem()
         Dim added As New Date(2026, 3, 4, 5, 6, 7)
-        Start(Entry("Ann", "1 Main Street", "555-1", "Work", added), Entry("Bob", "2 Oak Road", "555-2", "Family", added))
+        Start(Entry("Ann", "1 Main Street", "555-1", "Colleagues", added), Entry("Bob", "2 Oak Road", "555-2", "Family", added))
         form.lstAddresses.SelectedIndex = 1
         form.btnEdit.PerformClick()
         form.txtPhone.Text = "555-9"
         form.Close()
 
         Dim entries = Saved()
-        Assert.Equal({"Work", "Family"}, entries.Select(Function(entry) entry.Category))
+        Assert.Equal({"Colleagues", "Family"}, entries.Select(Function(entry) entry.Category))
         Assert.Equal(added, entries(0).DateAdded)
         form = New Form1()
         form.Show()
         Assert.Equal({"Ann, 1 Main Street, 555-1", "Bob, 2 Oak Road, 555-9"}, Rows())
+
+        ' Ann's category, as an imported one may be, is not in the drop-down list.
+        form.lstAddresses.SelectedIndex = 0
+        form.btnEdit.PerformClick()
+        form.Close()
+        Assert.Equal({"Family", "Colleagues"}, Saved().Select(Function(entry) entry.Category))
     End Sub
 
 End Class

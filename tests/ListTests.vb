@@ -38,23 +38,23 @@ Public Class ListTests
 
     <Fact>
     Public Sub Export_WritesALineForEachEntry()
-        Start(Entry("Ann", "1 Main Street", "555-1", "Work"), Entry("Bob", "2 Oak Road", "555-2", "Family"))
+        Start(Entry("Ann", "1 Main Street", "555-1", "Work"), Entry("Bob", "2 Oak Road, Flat 3", "555-2", "Family"))
         Dim csv As String = Path.GetFullPath("out.csv")
         AnswerFile(csv, "Save")
         form.btnExport.PerformClick()
 
-        Assert.Equal({"Ann,1 Main Street,555-1,Work", "Bob,2 Oak Road,555-2,Family"}, File.ReadAllLines(csv))
+        Assert.Equal({"Ann,1 Main Street,555-1,Work", "Bob,""2 Oak Road, Flat 3"",555-2,Family"}, File.ReadAllLines(csv))
     End Sub
 
     <Fact>
     Public Sub Import_AddsEachLineOfFourFields_AndSkipsTheOthers()
         Start(Entry("Ann", "1 Main Street", "555-1", "Work"))
         Dim csv As String = Path.GetFullPath("in.csv")
-        File.WriteAllLines(csv, {"Bob,2 Oak Road,555-2,Family", "Carl,3 Elm Lane,555-3", "Dora,4 Pine Road, Flat 2,555-4,Work"})
+        File.WriteAllLines(csv, {"Bob,2 Oak Road,555-2,Family", "Carl,3 Elm Lane,555-3", "Dora,4 Pine Road, Flat 2,555-4,Work", "Eve,""5 Ash Road, Flat 1"",555-5,Work"})
         AnswerFile(csv, "Open")
         form.btnImport.PerformClick()
 
-        Assert.Equal({"Ann, 1 Main Street, 555-1", "Bob, 2 Oak Road, 555-2"}, Rows())
+        Assert.Equal({"Ann, 1 Main Street, 555-1", "Bob, 2 Oak Road, 555-2", "Eve, 5 Ash Road, Flat 1, 555-5"}, Rows())
     End Sub
 
 End Class
