@@ -430,7 +430,7 @@ Public Class Form1
 
     Private Sub LoadSynonymsFromFile(filePath As String)
         ' Read synonyms from file and populate the synonym dictionary
-        Dim fullPath As String = System.Windows.Forms.Application.StartupPath & "\" & filePath
+        Dim fullPath As String = Application.StartupPath & "\" & filePath
         If Not IO.File.Exists(fullPath) Then
             MessageBox.Show("Synonyms file not found.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
