@@ -332,7 +332,7 @@ Public Class Form1
         txtSearch.Text = String.Empty
 
         ' Setting the text also fires TextChanged, which empties the suggestions.
-        UpdateAddressListBox(addressList.ToList())
+        UpdateAddressListBox(addressList)
     End Sub
 
     Private Function HighlightMatches(entry As AddressEntry, searchTerm As String) As String
